@@ -605,6 +605,13 @@ Public Class pp_patienthome_master
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(14708, 444, True))
     End Sub
 
+    ' The code-behind wires Page_Load with Handles, so events are not wired up by name too.
+    Protected Overrides ReadOnly Property SupportAutoEvents() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
     <DebuggerNonUserCode()>
     Protected Overrides Sub FrameworkInitialize()
         MyBase.FrameworkInitialize()
