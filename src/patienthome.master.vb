@@ -62,10 +62,9 @@ Partial Public Class PPortal_PatientHome
                         'SHR-BN-521
                         Dim Hospitalbll As New HospitalBLL
                         Dim HospitalDto As HospitalDto
-                        ' Takes the first hospital row returned for empty criteria, so at least
-                        ' one hospital row must exist; otherwise the Catch below skips the rest of
-                        ' the load, including the title and patient count.
-                        HospitalDto = Hospitalbll.Retrieve(criteria)(0)
+                        ' Takes the first hospital row returned for empty criteria; with no
+                        ' hospital row the hospital is taken as not central.
+                        HospitalDto = If(Hospitalbll.Retrieve(criteria).FirstOrDefault(), New HospitalDto)
 
                         ' Cleared again so the central lookup gets empty criteria and the other
                         ' branch gets only the Active filter.
@@ -125,15 +124,14 @@ Partial Public Class PPortal_PatientHome
                             Dim pr() As DataRow = pudt.Select("[PSC_DEFAULTHOSPITAL]='Y'")
                             If Not IsNothing(pr) AndAlso pr.Length > 0 Then
 
-                                ' Late-bound conversion to String; a DBNull in any of these
-                                ' columns raises an error, leaving the remaining flags unset.
-                                _LabAllowed = pr(0)("PSC_ENABLELABRESULT")
-                                _DonorAllowed = pr(0)("PSC_ENABLEBBDONAR")
-                                _TabularResultEnabled = pr(0)("PSC_ENABLETABULARVIEW")
-                                _EnableFileAttachments = pr(0)("PSC_ENABLEPFILEATTACHMENTS")
-                                _RadResultEnabled = pr(0)("PSC_ENABLERADRESULT")
-                                _TreatmentAllowed = pr(0)("PSC_ENABLETREATMENTVIEW")
-                                _PackageEnabled = pr(0)("PSC_ENABLEPACKAGEBOOKING")
+                                ' A DBNull in any of these columns gives an empty flag.
+                                _LabAllowed = pr(0)("PSC_ENABLELABRESULT").ToString
+                                _DonorAllowed = pr(0)("PSC_ENABLEBBDONAR").ToString
+                                _TabularResultEnabled = pr(0)("PSC_ENABLETABULARVIEW").ToString
+                                _EnableFileAttachments = pr(0)("PSC_ENABLEPFILEATTACHMENTS").ToString
+                                _RadResultEnabled = pr(0)("PSC_ENABLERADRESULT").ToString
+                                _TreatmentAllowed = pr(0)("PSC_ENABLETREATMENTVIEW").ToString
+                                _PackageEnabled = pr(0)("PSC_ENABLEPACKAGEBOOKING").ToString
                             End If
                         ElseIf pudt.Rows.Count = 1 Then
                             ' A single settings row is used whether or not it is flagged as
@@ -141,13 +139,13 @@ Partial Public Class PPortal_PatientHome
                             Dim pr() As DataRow = pudt.Select()
                             If Not IsNothing(pr) Then
 
-                                _LabAllowed = pr(0)("PSC_ENABLELABRESULT")
-                                _DonorAllowed = pr(0)("PSC_ENABLEBBDONAR")
-                                _TabularResultEnabled = pr(0)("PSC_ENABLETABULARVIEW")
-                                _EnableFileAttachments = pr(0)("PSC_ENABLEPFILEATTACHMENTS")
-                                _RadResultEnabled = pr(0)("PSC_ENABLERADRESULT")
-                                _TreatmentAllowed = pr(0)("PSC_ENABLETREATMENTVIEW")
-                                _PackageEnabled = pr(0)("PSC_ENABLEPACKAGEBOOKING")
+                                _LabAllowed = pr(0)("PSC_ENABLELABRESULT").ToString
+                                _DonorAllowed = pr(0)("PSC_ENABLEBBDONAR").ToString
+                                _TabularResultEnabled = pr(0)("PSC_ENABLETABULARVIEW").ToString
+                                _EnableFileAttachments = pr(0)("PSC_ENABLEPFILEATTACHMENTS").ToString
+                                _RadResultEnabled = pr(0)("PSC_ENABLERADRESULT").ToString
+                                _TreatmentAllowed = pr(0)("PSC_ENABLETREATMENTVIEW").ToString
+                                _PackageEnabled = pr(0)("PSC_ENABLEPACKAGEBOOKING").ToString
                             End If
 
                         End If

@@ -107,10 +107,12 @@ Public Class PortalTests
 
     <Fact>
     Public Sub WithoutHospitalOrPhotoTheDefaultTitleAndPhotoShow()
-        Site.Serve(Settings("Y"), User(1, "ANNA", "P1"), <Patient><PatientNo>P1</PatientNo></Patient>)
+        Site.Serve(Settings("Y", Flags(0)), User(1, "ANNA", "P1", "D1"), Doctor("D1", "JOHN SMITH", "Y", "H1"), <Patient><PatientNo>P1</PatientNo></Patient>)
         Dim html As String = Site.Home("ANNA")
         Assert.Contains("Ellíder - Online Portal", html)
         Assert.Contains("src=""img/nophoto.png""", html)
+        Assert.Contains("Dr. John Smith", html)
+        Assert.DoesNotContain(Items(0), html)
     End Sub
 
     <Fact>
@@ -148,6 +150,12 @@ Public Class PortalTests
         Dim html As String = Site.Home("KARL")
         Assert.DoesNotContain("Package Booking", html)
         Assert.Contains("Book Appointment", html)
+        Dim row As XElement = Settings("Y", "PSC_ENABLEPACKAGEBOOKING")
+        row.Element(Flags(0)).Remove()
+        Site.Serve(Hospital(), row, User(1, "KARL"))
+        html = Site.Home("KARL")
+        Assert.DoesNotContain("Package Booking", html)
+        Assert.Contains(Items(0), html)
     End Sub
 
     <Fact>
@@ -193,13 +201,13 @@ Public Class PortalTests
 
     <Fact>
     Public Sub FaultDuringLoadIsLoggedAndThePageStillRenders()
-        Site.Serve(Settings("Y"), User(1, "ANNA", Nothing, "D1"))
+        Site.Serve(Hospital(), Settings("Y"), User(1, "ANNA", "P9"))
         Dim before As Integer = If(File.Exists(Site.LogFile), File.ReadAllText(Site.LogFile).Length, 0)
         Dim html As String = Site.Home("ANNA", "?Page=fault")
         Dim entry As String = File.ReadAllText(Site.LogFile).Substring(before)
-        Assert.Contains("Method : Page_Load , Exception: ", entry)
+        Assert.Contains("Method : LoadPatientInfo , Exception: ", entry)
         Assert.Single(Regex.Matches(entry, "Exception Path : /PP/Home.aspx\?Page=fault "))
-        Assert.Contains("ArgumentOutOfRangeException", entry)
+        Assert.Contains("IndexOutOfRangeException", entry)
         Assert.Contains("</html>", html)
     End Sub
 End Class
