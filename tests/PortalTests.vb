@@ -3,7 +3,7 @@ Imports System.Net.Http
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-' The jobs of the patient home page, through the running site.
+' What the patient home page does, tested through the running site.
 <Collection("Site")>
 Public Class PortalTests
     Private ReadOnly Site As Site
